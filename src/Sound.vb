@@ -74,6 +74,15 @@ Partial Public Class Sound
     Private Sub CreateDevice()
         device = New Device()
     End Sub
+    Private Sub CreateWaveFormat()
+        waveFormat = New WaveFormat()
+        waveFormat.FormatTag = WaveFormatTag.Pcm
+        waveFormat.Channels = 1
+        waveFormat.BitsPerSample = 16
+        waveFormat.SamplesPerSecond = 22050
+        waveFormat.BlockAlign = CShort(waveFormat.Channels * waveFormat.BitsPerSample / 8)
+        waveFormat.AverageBytesPerSecond = waveFormat.BlockAlign * waveFormat.SamplesPerSecond
+    End Sub
     Private Sub CreateBuffer()
         ' Needs bufferDesc and device to be set first, or the buffer is built from empty fields.
         buffer = New Microsoft.DirectX.DirectSound.Buffer(bufferDesc, device)
@@ -93,6 +102,11 @@ Partial Public Class Sound
     Private Sub CreateCapture()
         capture = New Capture()
     End Sub
+    Private Sub CreateCapureDescription()
+        captureBuffDesc = New CaptureBufferDescription()
+        captureBuffDesc.Format = waveFormat
+        captureBuffDesc.BufferBytes = bufferDesc.BufferBytes
+    End Sub
     Private Sub CreateCaptureBuffer()
         captureBuffer = New CaptureBuffer(captureBuffDesc, capture)
     End Sub
@@ -109,5 +123,18 @@ Partial Public Class Sound
         Loop While i < 100000
     End Sub
     Public Sub Record()
+        captureBuffer.Start(False)
+        Do While captureBuffer.Capturing
+            Thread.Sleep(10)
+        Loop
+        ' A new recording replaces the old one.
+        stream.SetLength(0)
+        captureBuffer.Read(0, stream, captureBuffDesc.BufferBytes, LockFlag.None)
+        stream.Position = 0
+        buffer.Write(0, stream, CInt(stream.Length), LockFlag.None)
+    End Sub
+    Public Sub Play()
+        buffer.SetCurrentPosition(0)
+        buffer.Play(0, BufferPlayFlags.Default)
     End Sub
 End Class
