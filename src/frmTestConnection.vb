@@ -30,32 +30,46 @@ Public Class frmTestConnection
         Try
             wiimotecollection.FindAllWiimotes()
         Catch wnfex As WiimoteNotFoundException
+            tmrProgressBar.Enabled = False
             MessageBox.Show(wnfex.Message, "Wiimote not found error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         Catch wex As WiimoteException
+            tmrProgressBar.Enabled = False
             MessageBox.Show(wex.Message, "Wiimote error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         Catch ex As Exception
+            tmrProgressBar.Enabled = False
             MessageBox.Show(ex.Message, "Unknown error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
 
-        For Each wm As Wiimote In wiimotecollection
-            wm.Connect()
-            ' The lights are set from the connection order, so each remote shows a different
-            ' pattern.
-            wm.SetLEDs(index)
-            If index = 1 Then
-                lblStatus.Text = "Status: One Wiimote Connected"
-            Else : lblStatus.Text = "Status: Two Wiimotes Connected"
-            End If
-            ' Balance boards are left on their default report. The True argument asks for
-            ' continuous reports.
-            If wm.WiimoteState.ExtensionType <> ExtensionType.BalanceBoard Then wm.SetReportType(InputReport.IRAccel, True)
-            If wm.WiimoteState.ExtensionType = ExtensionType.Nunchuk Then
-            End If
-            index = index + 1
-        Next
+        Try
+            For Each wm As Wiimote In wiimotecollection
+                wm.Connect()
+                ' The lights are set from the connection order, so each remote shows a different
+                ' pattern.
+                wm.SetLEDs(index)
+                If index = 1 Then
+                    lblStatus.Text = "Status: One Wiimote Connected"
+                Else : lblStatus.Text = "Status: Two Wiimotes Connected"
+                End If
+                ' Balance boards are left on their default report. The True argument asks for
+                ' continuous reports.
+                If wm.WiimoteState.ExtensionType <> ExtensionType.BalanceBoard Then wm.SetReportType(InputReport.IRAccel, True)
+                If wm.WiimoteState.ExtensionType = ExtensionType.Nunchuk Then
+                End If
+                index = index + 1
+            Next
+        Catch ex As Exception
+            ' A remote that fails to connect leaves none connected.
+            tmrProgressBar.Enabled = False
+            For Each wm As Wiimote In wiimotecollection
+                wm.Disconnect()
+            Next
+            lblStatus.Text = "Status: Not Connected To Wiimote"
+            MessageBox.Show(ex.Message, "Wiimote error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
 
         ProgressBar.Value = 100
         tmrProgressBar.Enabled = False

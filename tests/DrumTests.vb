@@ -29,6 +29,21 @@ Public Class DrumTests
         Return drums
     End Function
 
+    ' Presses the connection screen's button and closes the error message that it shows with this caption.
+    Private Shared Sub PressAndCloseError(ByVal connection As frmTestConnection, ByVal caption As String)
+        Dim shown As Boolean = False
+        Dim closer As New Timer With {.Interval = 100, .Enabled = True}
+        AddHandler closer.Tick, Sub()
+                                    For Each message As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Text = caption).ToList()
+                                        shown = True
+                                        message.Close()
+                                    Next
+                                End Sub
+        connection.btnTestConnection.PerformClick()
+        closer.Dispose()
+        Assert.True(shown)
+    End Sub
+
     <Fact>
     Public Sub ConnectingTwoWiimotesOpensTheDrumScreenAndClosingItClosesTheConnectionScreen()
         Dim connection As frmTestConnection = Connect(Path.GetTempFileName())
@@ -43,6 +58,26 @@ Public Class DrumTests
 
         drums.Close()
         Assert.True(connection.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub AFailedConnectionStopsTryingAndLeavesNoWiimoteConnected()
+        Dim wiimotes As String = Path.GetTempFileName()
+        Environment.SetEnvironmentVariable("WIIMOTES", wiimotes)
+        Dim connection As New frmTestConnection()
+        connection.Show()
+        PressAndCloseError(connection, "Wiimote not found error")
+        Assert.False(connection.tmrProgressBar.Enabled)
+
+        ' Wiimote 2 is out of range: Wiimote 1, already connected, is disconnected again.
+        File.WriteAllText(wiimotes, "2" & vbLf & "2 off" & vbLf)
+        Dim printed As New StringWriter()
+        Console.SetOut(printed)
+        PressAndCloseError(connection, "Wiimote error")
+        Assert.False(connection.tmrProgressBar.Enabled)
+        Assert.Equal("Status: Not Connected To Wiimote", connection.lblStatus.Text)
+        Assert.Contains("Wiimote 1: Disconnect", printed.ToString())
+        connection.Close()
     End Sub
 
     <Fact>

@@ -1,7 +1,8 @@
 ' Stand-in for WiimoteLib, the library that talks to Wiimotes over Bluetooth; no Wiimote is reached
 ' here. The file named by the environment variable WIIMOTES plays the device: its first line is the
 ' number of paired Wiimotes, and each later line "N X Y Z" is one accelerometer reading, in g, of
-' Wiimote N (1 is the first). Each command that a Wiimote receives is printed to standard output.
+' Wiimote N (1 is the first). A line "N off" puts Wiimote N out of range: it fails to connect. Each
+' command that a Wiimote receives is printed to standard output.
 Namespace WiimoteLib
 
     Public Enum ExtensionType
@@ -56,6 +57,7 @@ Namespace WiimoteLib
         Public WiimoteState As New WiimoteState
         Private Number As Integer
         Private FileName As String
+        Private Disconnected As Boolean
 
         Friend Sub New(ByVal pNumber As Integer, ByVal pFileName As String)
             Number = pNumber
@@ -64,6 +66,12 @@ Namespace WiimoteLib
 
         Public Sub Connect()
             Console.WriteLine("Wiimote " & Number & ": Connect")
+            If File.ReadLines(FileName).Contains(Number & " off") Then Throw New WiimoteException("Wiimote " & Number & " is out of range.")
+        End Sub
+
+        Public Sub Disconnect()
+            Console.WriteLine("Wiimote " & Number & ": Disconnect")
+            Disconnected = True
         End Sub
 
         Public Sub SetLEDs(ByVal leds As Integer)
@@ -96,7 +104,7 @@ Namespace WiimoteLib
                         WiimoteState.AccelState.Values.Z = CSng(Val(fields(3)))
                         RaiseEvent WiimoteChanged(Me, New WiimoteChangedEventArgs With {.WiimoteState = WiimoteState})
                     End If
-                Loop
+                Loop Until Disconnected
             End Using
         End Sub
     End Class
