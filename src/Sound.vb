@@ -66,7 +66,7 @@ Partial Public Class Sound
         CreateBuffer()
         SetCooperativeLevel()
         CreateCapture()
-        CreateCapureDescription()
+        CreateCaptureDescription()
         CreateCaptureBuffer()
         CreateStreamBuffer()
         CreateStream()
@@ -102,7 +102,7 @@ Partial Public Class Sound
     Private Sub CreateCapture()
         capture = New Capture()
     End Sub
-    Private Sub CreateCapureDescription()
+    Private Sub CreateCaptureDescription()
         captureBuffDesc = New CaptureBufferDescription()
         captureBuffDesc.Format = waveFormat
         captureBuffDesc.BufferBytes = bufferDesc.BufferBytes
