@@ -113,7 +113,7 @@ Partial Public Class Sound
     Private Sub CreateStream()
         ' The Byte converts to the initial capacity; a MemoryStream grows past it as it is
         ' written.
-        stream = New System.IO.MemoryStream(CInt(streamBuffer))
+        stream = New System.IO.MemoryStream(streamBuffer)
     End Sub
     Private Sub CreateStreamBuffer()
         streamBuffer = Nothing
